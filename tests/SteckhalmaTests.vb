@@ -61,14 +61,14 @@ Public Class SteckhalmaTests
 
     ' The cells whose button shows a peg, by their row and column.
     Private Function Steine() As String
-        Dim stein = Global.Steckhalma.My.Resources.stein.GetPixel(0, 0).ToArgb()
+        Dim stein = Farbe(Global.Steckhalma.My.Resources.stein)
         Return String.Join(" ", From b In Spiel.Controls.OfType(Of Button)()
-                                Where b IsNot Spiel.Button1 AndAlso Pixel(b) = stein
+                                Where b IsNot Spiel.Button1 AndAlso Farbe(b.BackgroundImage) = stein
                                 Select b.Name.Substring(6))
     End Function
 
-    Private Shared Function Pixel(ByVal b As Button) As Integer
-        Return CType(b.BackgroundImage, Bitmap).GetPixel(0, 0).ToArgb()
+    Private Shared Function Farbe(ByVal bild As Image) As Integer
+        Return CType(bild, Bitmap).GetPixel(0, 0).ToArgb()
     End Function
 
     Private Sub Warten(ByVal bis As Func(Of Boolean))
@@ -142,9 +142,9 @@ Public Class SteckhalmaTests
         Dim stand = Steine()
         Klick(Spiel.ZugvorführungStart)
         Assert.Equal("0", Spiel.TextBox1.Text)
-        Dim rot = Global.Steckhalma.My.Resources.steinred.GetPixel(0, 0).ToArgb()
-        Dim grün = Global.Steckhalma.My.Resources.stein2green.GetPixel(0, 0).ToArgb()
-        Warten(Function() Pixel(Spiel.Button24) = rot AndAlso Pixel(Spiel.Button44) = grün)
+        Dim rot = Farbe(Global.Steckhalma.My.Resources.steinred)
+        Dim grün = Farbe(Global.Steckhalma.My.Resources.stein2green)
+        Warten(Function() Farbe(Spiel.Button24.BackgroundImage) = rot AndAlso Farbe(Spiel.Button44.BackgroundImage) = grün)
         Warten(Function() Not Spiel.Timer1.Enabled)
         Assert.Equal(stand, Steine())
         Assert.Equal("2", Spiel.TextBox1.Text)
