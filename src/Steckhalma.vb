@@ -272,7 +272,9 @@ Public Class Steckhalma
         mycontext = BufferedGraphicsManager.Current ' get the buffer of the application domain
         ' maximum size for the primary graphics buffer of the buffered graphics context
         mycontext.MaximumBuffer = New Size(Me.DisplayRectangle.Size)
-        grafx = mycontext.Allocate(Me.CreateGraphics, Me.DisplayRectangle) 'create graphics buffer
+        Using ziel As Graphics = Me.CreateGraphics
+            grafx = mycontext.Allocate(ziel, Me.DisplayRectangle) 'create graphics buffer
+        End Using
 
         'Background
         mybackground = My.Resources.EinerBleibtBgd2
@@ -680,8 +682,9 @@ Public Class Steckhalma
 
         Dim myMsg As String
         Dim myformat As New BinaryFormatter
-        Dim myfile As FileStream
+        Dim myfile As FileStream = Nothing
         Dim Index As Integer
+        Dim Geladen(MaxJournalInd) As Bewegung   'erst nach vollständigem Lesen ins Journal
         Dim myOpenFileDialog As New OpenFileDialog()
 
         myformat.Binder = New SpielstandBinder()
@@ -710,11 +713,12 @@ Public Class Steckhalma
                     'Import des Spielstandes und der Spielerzüge
                     SaveJournalInd = myformat.Deserialize(myfile)
                     For Index = 1 To SaveJournalInd.Index
-                        ' Journal has slots 0 to 50. A count above 50 raises an exception here,
-                        ' which the Catch reports, and the board is not rebuilt.
-                        Journal(Index) = myformat.Deserialize(myfile)
+                        ' Geladen has slots 0 to 50 like Journal. A count above 50 raises an exception
+                        ' here, which the Catch reports, and neither Journal nor the board is changed.
+                        Geladen(Index) = myformat.Deserialize(myfile)
                     Next
                     myfile.Close() 'Datei freigeben
+                    Journal = Geladen
 
                     'Es werden alle internen Werte auf Startwerte gesetzt
                     DemoIsRunning = False
@@ -743,6 +747,8 @@ Public Class Steckhalma
 
         Catch ex As Exception
             MsgBox("Import: " & ex.Message)
+        Finally
+            If myfile IsNot Nothing Then myfile.Close() 'Datei freigeben
         End Try
 
     End Sub
@@ -753,7 +759,7 @@ Public Class Steckhalma
     Private Sub Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Export.Click
         Dim myfilename As String
         Dim myformat As New BinaryFormatter
-        Dim myfile As FileStream
+        Dim myfile As FileStream = Nothing
         Dim Index As Integer
         Dim mySaveFileDialog As New SaveFileDialog()
 
@@ -796,6 +802,8 @@ Public Class Steckhalma
 
             Catch ex As Exception
                 MsgBox("Export: " & ex.Message)
+            Finally
+                If myfile IsNot Nothing Then myfile.Close()
             End Try
         Else
             MsgBox("Export:Keine gespeicherten Züge verfügbar!")
