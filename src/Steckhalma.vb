@@ -22,8 +22,6 @@ Public Class Steckhalma
     Private tmpInt As Integer
     Private mybackground As Image
     Private ButtonName As String             'Name eines Buttons in Kontext zugewiesen
-    Private VonButton As String              'temp merkmal des ausgangsfeldes
-    Private ZwButton As String
     Private MaxMin As Size = New System.Drawing.Size             'zum Einhalten der Fenstergröße beim minimieren und maximieren
 
 
@@ -319,7 +317,6 @@ Public Class Steckhalma
 
         Select Case Auswahl
             Case Auswahl_Typ.Von
-                VonButton = sender.name
                 'Ursprungszeile und -spalte des Steins, den man bewegen will
                 Auswahl = Auswahl_Typ.Nach 'Auswahl des Zielfeldes
                 VonZeile = Zeile
@@ -359,13 +356,11 @@ Public Class Steckhalma
             Exit Sub
         End If
 
-        Dim tmp As Integer
         'Zug in der Waagerechten
         If VonZeile = Zeile Then
             ' Clicking the same cell twice passes the diagonal check and is refused here, because
             ' the distance is 0.
-            tmp = Math.Abs(Spalte - VonSpalte)
-            If tmp <> 2 Then
+            If Math.Abs(Spalte - VonSpalte) <> 2 Then
                 MsgBox("Falsche Schrittweite")
                 Auswahl = Auswahl_Typ.Von
                 Exit Sub
@@ -427,8 +422,7 @@ Public Class Steckhalma
 
         'Zug in der Senkrechten
         If VonSpalte = Spalte Then
-            tmp = Math.Abs(Zeile - VonZeile)
-            If tmp <> 2 Then
+            If Math.Abs(Zeile - VonZeile) <> 2 Then
                 MsgBox("Falsche Schrittweite")
                 Auswahl = Auswahl_Typ.Von
                 Exit Sub
@@ -680,7 +674,6 @@ Public Class Steckhalma
 
     Private Sub Import_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Import.Click
 
-        Dim myMsg As String
         Dim myformat As New BinaryFormatter
         Dim myfile As FileStream = Nothing
         Dim Index As Integer
@@ -707,8 +700,6 @@ Public Class Steckhalma
 
                 myfile = myOpenFileDialog.OpenFile
                 If (myfile IsNot Nothing) Then
-
-                    myMsg = myfile.Name
 
                     'Import des Spielstandes und der Spielerzüge
                     SaveJournalInd = myformat.Deserialize(myfile)
