@@ -110,7 +110,7 @@ Public Class Steckhalma
 
         mycontext = BufferedGraphicsManager.Current ' get the buffer of the application domain
         ' maximum size for the primary graphics buffer of the buffered graphics context
-        mycontext.MaximumBuffer = New Size(Me.DisplayRectangle.Size)
+        mycontext.MaximumBuffer = Me.DisplayRectangle.Size
         ' OnPaint renders grafx, so this buffer must exist before the first paint.
         grafx = mycontext.Allocate(Me.CreateGraphics, Me.DisplayRectangle) 'create graphics buffer
         mybackground = My.Resources.Steckhalma
@@ -269,7 +269,7 @@ Public Class Steckhalma
         'create graphics buffer
         mycontext = BufferedGraphicsManager.Current ' get the buffer of the application domain
         ' maximum size for the primary graphics buffer of the buffered graphics context
-        mycontext.MaximumBuffer = New Size(Me.DisplayRectangle.Size)
+        mycontext.MaximumBuffer = Me.DisplayRectangle.Size
         Using ziel As Graphics = Me.CreateGraphics
             grafx = mycontext.Allocate(ziel, Me.DisplayRectangle) 'create graphics buffer
         End Using
