@@ -92,7 +92,7 @@ Public Class Steckhalma
 
     'Beim Anwendungsstart wird die mitgelieferte Grafik geladen, das Anwendungsfenster angepasst und die Steine des Spielfeldes werden versteckt
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Steckhalma_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Minimum and maximum size are pinned to the designer size, because the drawing buffer is
         ' allocated for the current DisplayRectangle and would not cover a larger window.
