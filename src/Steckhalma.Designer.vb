@@ -73,7 +73,7 @@ Partial Class Steckhalma
         Me.Button15 = New System.Windows.Forms.Button()
         Me.Button14 = New System.Windows.Forms.Button()
         Me.Button13 = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.ZugZurück = New System.Windows.Forms.Button()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -491,15 +491,15 @@ Partial Class Steckhalma
         Me.Button13.TabIndex = 0
         Me.Button13.UseVisualStyleBackColor = False
         '
-        'Button1
+        'ZugZurück
         '
-        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Location = New System.Drawing.Point(204, 537)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(139, 31)
-        Me.Button1.TabIndex = 34
-        Me.Button1.Text = "Ein Zug zurück"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.ZugZurück.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ZugZurück.Location = New System.Drawing.Point(204, 537)
+        Me.ZugZurück.Name = "ZugZurück"
+        Me.ZugZurück.Size = New System.Drawing.Size(139, 31)
+        Me.ZugZurück.TabIndex = 34
+        Me.ZugZurück.Text = "Ein Zug zurück"
+        Me.ZugZurück.UseVisualStyleBackColor = True
         '
         'TextBox1
         '
@@ -521,7 +521,7 @@ Partial Class Steckhalma
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.ClientSize = New System.Drawing.Size(564, 625)
         Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.ZugZurück)
         Me.Controls.Add(Me.Button75)
         Me.Controls.Add(Me.Button74)
         Me.Controls.Add(Me.Button73)
@@ -614,7 +614,7 @@ Partial Class Steckhalma
     Friend WithEvents Import As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZugvorführungStart As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZugvorführungHalt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ZugZurück As System.Windows.Forms.Button
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents ZugvorführungFortsetzen As System.Windows.Forms.ToolStripMenuItem
 

@@ -131,7 +131,7 @@ Public Class Steckhalma
 
         mybackground = My.Resources.EinerBleibtBgd2
 
-        Button1.Visible = False
+        ZugZurück.Visible = False
         TextBox1.Visible = False
 
         'Die Buttons des Spielfeldes erstmal verstecken
@@ -233,7 +233,7 @@ Public Class Steckhalma
 
         Auswahl = Auswahl_Typ.Von   'nach Initialisierung wird der Ausgangsstein gewählt
         GoBack = False          'Rücksetzen ist nicht erlaubt
-        Button1.Visible = True  'Rücksetzbutton erscheint
+        ZugZurück.Visible = True  'Rücksetzbutton erscheint
         TextBox1.Visible = True
         TextBox1.Text = "0"
         ' Bound must be copied before JournalInd is zeroed. It keeps the move count of the game
@@ -645,7 +645,7 @@ Public Class Steckhalma
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ZugZurück_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZugZurück.Click
 
         'Es ist der Rücksetzbutton. Ist das Journal leer, so gibt es auch nichts zurückzusetzen
         If JournalInd = 0 Then

@@ -63,7 +63,7 @@ Public Class SteckhalmaTests
     Private Function Steine() As String
         Dim stein = Farbe(Global.Steckhalma.My.Resources.stein)
         Return String.Join(" ", From b In Spiel.Controls.OfType(Of Button)()
-                                Where b IsNot Spiel.Button1 AndAlso Farbe(b.BackgroundImage) = stein
+                                Where b IsNot Spiel.ZugZurück AndAlso Farbe(b.BackgroundImage) = stein
                                 Select b.Name.Substring(6))
     End Function
 
@@ -90,7 +90,7 @@ Public Class SteckhalmaTests
     Public Sub StartScreenHidesBoardUndoAndCounter()
         Assert.False(Spiel.Button44.Visible)
         Assert.False(Spiel.Button13.Visible)
-        Assert.False(Spiel.Button1.Visible)
+        Assert.False(Spiel.ZugZurück.Visible)
         Assert.False(Spiel.TextBox1.Visible)
     End Sub
 
@@ -119,7 +119,7 @@ Public Class SteckhalmaTests
         Klick(Spiel.NeuesSpiel)
         Dim vorher = Steine()
         Zug(Spiel.Button24, Spiel.Button44)
-        Klick(Spiel.Button1)
+        Klick(Spiel.ZugZurück)
         Assert.Equal(vorher, Steine())
         Assert.Equal("0", Spiel.TextBox1.Text)
     End Sub
@@ -205,7 +205,7 @@ Public Class SteckhalmaTests
     <Fact>
     Public Sub ActionsWithoutMovesSayThereAreNone()
         Klick(Spiel.NeuesSpiel)
-        Assert.Equal("Weiteres Rücksetzen nicht mehr möglich", Klick(Spiel.Button1))
+        Assert.Equal("Weiteres Rücksetzen nicht mehr möglich", Klick(Spiel.ZugZurück))
         Assert.Equal("Export:Keine gespeicherten Züge verfügbar!", Klick(Spiel.Export))
         Assert.Equal("Keine gespeicherten Züge verfügbar", Klick(Spiel.ZugvorführungStart))
         Assert.False(Spiel.Timer1.Enabled)
